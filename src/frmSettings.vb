@@ -42,6 +42,7 @@ Public Class frmSettings
         appsettings.load("")
 
         loadChSettings()
+        loadIPSettings()
 
         tbNetworkName.Text = appsettings.networkName
         tbNetworkKey.Text = appsettings.networkkey
