@@ -421,6 +421,6 @@ Public Class Main
 
     Private Sub AdvancedSettingsToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles AdvancedSettingsToolStripMenuItem.Click
         Dim advformSettings As New frmAdvancedSettings()
-        frmAdvancedSettings.ShowDialog()
+        advformSettings.ShowDialog()
     End Sub
 End Class

@@ -121,7 +121,7 @@ Public Class clsDiscovererDeviceSettingsCollection
                                 Next
                             End If
                         End If
-                        If setting.setting_type = "string" Then
+                        If setting.setting_type = "string" Or setting.setting_type = "number" Then
                             If setting.setting_value = "" Then
                                 inset_value = setting.setting_default_value
                             Else

@@ -639,7 +639,7 @@ Partial Public Class frmAdvancedSettings
         End If
 
         For Each setting As clsDiscovererDeviceSetting In settings.settings
-            If setting.setting_type = "string" Then
+            If setting.setting_type = "string" Or setting.setting_type = "number" Then
                 If setting.setting_name.ToLower = "location" Then
                     Debug.Print("HELLO")
                 End If

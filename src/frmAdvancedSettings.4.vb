@@ -187,6 +187,7 @@ Partial Public Class frmAdvancedSettings
     Function ValidatedOK(ByVal tabname) As Boolean
 
         do_clear_errlables("lblErr", Controls)
+        If tabname = WirelessSettings.Name Then Return validatedOK_WirelessSettings()
         Return True
     End Function
     Dim current_tab As String = ""
