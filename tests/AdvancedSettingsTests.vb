@@ -14,18 +14,6 @@ Public Class AdvancedSettingsTests
         Return p
     End Function
 
-    ''' <summary>Shows a new form, hands it to act, and closes it.</summary>
-    Private Sub WithForm(ByVal act As Action(Of frmAdvancedSettings))
-        RunUi(Sub()
-                  Answer(Sub(f)
-                             act(CType(f, frmAdvancedSettings))
-                             f.Close()
-                         End Sub)
-                  Dim form As New frmAdvancedSettings()
-                  form.ShowDialog()
-              End Sub)
-    End Sub
-
     Private Sub Open(ByVal a As frmAdvancedSettings, ByVal file As String)
         Answer(Sub(d) ChooseFile(d, file, "Open"))
         a.OpenToolStripMenuItem.PerformClick()
@@ -37,7 +25,7 @@ Public Class AdvancedSettingsTests
         Dim good = CfgFile("good.CFG", "// Setup File", "NAME=""Station 9""", "SSID=""Field""", "SECURITY=WEP_104",
                            "WIFI_KEY=""abcdef""", "CHANNEL_LIST=1,6,11", "NETWORK_TYPE=A", "FIXED_IP=Y", "IP_ADDRESS=10.0.0.5",
                            "BAUD=9600", "AVE_TIME=10", "HPA_OFFSET=-2.5", "TIMESTAMP=Y", "LOGRAW=N", "MYKEY=hello", "SAVE")
-        WithForm(Sub(a)
+        WithForm(Of frmAdvancedSettings)(Sub(a)
                      Open(a, bad)
                      Assert.Equal({"", ""}, {a.tbDeviceName.Text, a.tbNetworkName.Text})
 
@@ -88,7 +76,7 @@ Public Class AdvancedSettingsTests
                      "LATEST=N" & vbCrLf & "LOGRAW=N" & vbCrLf & "AVE_TIME=10" & vbCrLf & "HPA_OFFSET=-2.5" & vbCrLf &
                      "FTP_ADDRESS=1.2.3.4" & vbCrLf & "SNTP_ENABLED=N" & vbCrLf & "SAVE" & vbCrLf, File.ReadAllText(saved & ".CFG"))
 
-        WithForm(Sub(a)
+        WithForm(Of frmAdvancedSettings)(Sub(a)
                      Open(a, saved & ".CFG")
                      Assert.Equal({"Station 9", "Field", "abcdef", "10", "-2.5"}, {a.tbDeviceName.Text, a.tbNetworkName.Text, a.tbNetworkKey.Text, a.tbAveTime.Text, a.tbHPAOffset.Text})
                      Assert.Equal({"WPA2 with key", "Infrastructure", "Dynamic", "9600"},
@@ -100,7 +88,7 @@ Public Class AdvancedSettingsTests
 
     <Fact>
     Public Sub LeavingTheWirelessTabIsRefusedWhileItIsInvalid()
-        WithForm(Sub(a)
+        WithForm(Of frmAdvancedSettings)(Sub(a)
                      a.TabControl1.SelectedTab = a.SensorSettings
                      Assert.Same(a.WirelessSettings, a.TabControl1.SelectedTab)
                      Assert.Equal({"You must provide a device name", "You must provide a network name", "You must select a security setting", "You must provide a network key"},
@@ -129,7 +117,7 @@ Public Class AdvancedSettingsTests
 
     <Fact>
     Public Sub AddressPanelAndChannelChoiceFollowTheUser()
-        WithForm(Sub(a)
+        WithForm(Of frmAdvancedSettings)(Sub(a)
                      a.cmbFixedDynamic.SelectedItem = "Fixed"
                      Assert.True(a.pnlIPSettings.Visible)
                      a.cmbFixedDynamic.SelectedItem = "Dynamic"

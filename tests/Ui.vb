@@ -67,6 +67,18 @@ Public Module Ui
         t.Start()
     End Sub
 
+    ''' <summary>Shows a new form of type T as a dialog, hands it to act, and closes it.</summary>
+    Public Sub WithForm(Of T As {Form, New})(ByVal act As Action(Of T))
+        RunUi(Sub()
+                  Answer(Sub(f)
+                             act(CType(f, T))
+                             f.Close()
+                         End Sub)
+                  Dim form As New T()
+                  form.ShowDialog()
+              End Sub)
+    End Sub
+
     ''' <summary>The text of a message box.</summary>
     Public Function MessageText(ByVal box As Form) As String
         Return CStr(box.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(box))
