@@ -10,8 +10,10 @@ exec unshare -n sh -c '
 ip link set lo up
 logger="mono $1/stubs/StandInLogger/bin/Debug/net48/StandInLogger.exe"
 $logger Logger-North 00-04-A3-10-00-02 127.0.0.2 127.255.255.255 &
+north=$!
 $logger Logger-South 00-04-A3-10-00-03 127.0.0.3 127.255.255.255 &
+south=$!
 sleep 2
 mono "$1/src/bin/Debug/net48/JalriVio.exe"
-kill $(jobs -p)
+kill $north $south
 ' sh "$top"
