@@ -7,6 +7,7 @@ Public Class Main
     Public Delegate Sub DelUpdate_rows(ByVal inmess As udpMessage)
     Private Delegate Sub DoStuffDelegate()
     Public log As String = ""
+    Private ReadOnly logLock As New Object
     Dim GlobalUDP As UdpState
     Public mouseoverrow As Double
     Private Structure urlresp
@@ -73,10 +74,13 @@ Public Class Main
         Return False
     End Function
     ''' <summary>
-    ''' Appends to the in-memory log. Nothing in this class writes the log elsewhere.
+    ''' Appends to the in-memory log. Nothing in this class writes the log elsewhere. Replies are
+    ''' logged on pool threads while the UI thread logs its sends, so one append runs at a time.
     ''' </summary>
     Private Sub logmess(ByVal intext As String)
-        log = log & intext & vbCrLf
+        SyncLock logLock
+            log = log & intext & vbCrLf
+        End SyncLock
     End Sub
 
     Private Function GetBroadcastAddress(ByVal address As IPAddress, ByVal subnetMask As IPAddress) As IPAddress
@@ -154,6 +158,8 @@ Public Class Main
         ' Retrieve the UdpClient object used to receive this message.
 
         Dim u As UdpState = CType(ar.AsyncState, UdpState)
+        ' Closing the form closes the socket, which ends the pending receive here.
+        If IsNothing(u.UDPClient.Client) Then Return
 
         ' Find out which IPEndPoint sent this message.
         receiveBytes = u.UDPClient.EndReceive(ar, u.ep)
@@ -192,7 +198,7 @@ Public Class Main
         My.Settings.macaddresscolwidth = DataGridView1.Columns(2).Width
         My.Settings.Save()
         If Not IsNothing(GlobalUDP.UDPClient) Then
-            If GlobalUDP.UDPClient.Available = -1 Then
+            If Not IsNothing(GlobalUDP.UDPClient.Client) Then
                 GlobalUDP.UDPClient.Close()
             End If
         End If

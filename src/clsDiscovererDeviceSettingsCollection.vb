@@ -3,7 +3,7 @@ Public Class clsDiscovererDeviceSettingsCollection
     Public settings As New List(Of clsDiscovererDeviceSetting)
     Public manualsettings As New List(Of clsNVP)
     Public Function validate(Optional ByVal itemname As String = "") As String
-        If itemname = "" Then
+        If itemname <> "" Then
             For Each setting In settings
                 If setting.setting_name = itemname Then
                     Return validateitem(setting)

@@ -747,9 +747,7 @@ Partial Public Class frmAdvancedSettings
         ' SAVE is always the last line, after every setting.
         output &= "SAVE" & vbCrLf
 
-        writefile(fname, output)
-
-        Return "ok"
+        Return writefile(fname, output)
 
     End Function
 

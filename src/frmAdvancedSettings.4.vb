@@ -221,7 +221,9 @@ Partial Public Class frmAdvancedSettings
 
 
         If SaveFileDialog1.FileName <> "" Then
-            writesettingstofile(SaveFileDialog1.FileName)
+            ' Any result other than "ok" is the error text to show.
+            Dim Result As String = writesettingstofile(SaveFileDialog1.FileName)
+            If Not Result.ToUpper = "OK" Then MsgBox(Result, vbExclamation)
         End If
     End Sub
 

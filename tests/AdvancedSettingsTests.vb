@@ -63,12 +63,22 @@ Public Class AdvancedSettingsTests
                              a.tbHPAOffset.Text = "-2.5"
                              a.chkTimestamp.Checked = True
                              SetAddress(a, "tbFTPAddress", "1.2.3.4")
+                             ' A file that cannot be written is reported, not passed over.
+                             Directory.CreateDirectory(saved & "-dir.CFG")
+                             Dim shown As String = ""
+                             Answer(Sub(d) ChooseFile(d, saved & "-dir", "Save"))
+                             Answer(Sub(b)
+                                        shown = MessageText(b)
+                                        Press(b, "OK")
+                                    End Sub)
+                             a.SaveToolStripMenuItem.PerformClick()
+                             Assert.StartsWith("ERROR. Access to the path", shown)
                              Answer(Sub(d) ChooseFile(d, saved, "Save"))
                              a.SaveToolStripMenuItem.PerformClick()
                              f.Close()
                          End Sub)
                   m.AdvancedSettingsToolStripMenuItem.PerformClick()
-                  CloseMain(m)
+                  m.Close()
               End Sub)
         Assert.Equal("// Setup File " & vbCrLf & "NAME=""Station 9""" & vbCrLf & "SSID=""Field""" & vbCrLf & "SECURITY=WPA2_WITH_KEY" & vbCrLf &
                      "WIFI_KEY=""abcdef""" & vbCrLf & "NETWORK_TYPE=I" & vbCrLf & "FIXED_IP=N" & vbCrLf & "CHANNEL_LIST=6" & vbCrLf &

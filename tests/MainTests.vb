@@ -16,12 +16,12 @@ Public Class MainTests
                   Assert.Equal({"Device", "IP Address", "Mac Address"}, m.DataGridView1.Columns.Cast(Of DataGridViewColumn)().Select(Function(c) c.HeaderText))
                   Assert.Equal({250, 120, 130}, m.DataGridView1.Columns.Cast(Of DataGridViewColumn)().Select(Function(c) c.Width))
                   m.DataGridView1.Columns(1).Width = 175
-                  CloseMain(m)
+                  m.Close()
 
                   s.Reload()
                   m = OpenMain()
                   Assert.Equal(175, m.DataGridView1.Columns(1).Width)
-                  CloseMain(m)
+                  m.Close()
               End Sub)
     End Sub
 
@@ -35,7 +35,7 @@ Public Class MainTests
                              f.Close()
                          End Sub)
                   m.AboutToolStripMenuItem.PerformClick()
-                  CloseMain(m)
+                  m.Close()
                   Assert.Contains(GetType(JalriVio.Main).Assembly.GetName().Version.ToString(), shown)
               End Sub)
     End Sub
@@ -52,7 +52,7 @@ Public Class MainTests
                       Assert.True(WaitFor(Function() m.DataGridView1.Rows.Count = 2))
                       Assert.Equal({"North", "127.0.0.2", "00-04-A3-00-00-02"}, Cells(m.DataGridView1.Rows(0)))
                       Assert.Equal({"South", "127.0.0.3", "00-04-A3-00-00-03"}, Cells(m.DataGridView1.Rows(1)))
-                      CloseMain(m)
+                      m.Close()
                   End Using
               End Sub)
     End Sub
@@ -72,7 +72,7 @@ Public Class MainTests
                   Assert.Equal({"North", "127.0.0.7", "00-04-A3-00-00-02"}, Cells(m.DataGridView1.Rows(0)))
                   Assert.Equal({"South", "127.0.0.3", "00-04-A3-00-00-03"}, Cells(m.DataGridView1.Rows(1)))
                   Assert.Contains("Ignoring incomplete message from 127.0.0.5", m.log)
-                  CloseMain(m)
+                  m.Close()
               End Sub)
     End Sub
 
@@ -90,7 +90,7 @@ Public Class MainTests
                       Send("127.0.0.3", Prefix, "00-04-A3-00-00-03", "South")
                       Assert.True(WaitFor(Function() m.DataGridView1.Rows.Count = 1))
                       Assert.Equal("South", m.DataGridView1.Rows(0).Cells(0).Value)
-                      CloseMain(m)
+                      m.Close()
                   End Using
               End Sub)
     End Sub
@@ -119,7 +119,7 @@ Public Class MainTests
                              End Sub)
                       m.SynchroniseLoggerTimeToolStripMenuItem.PerformClick()
                   Next
-                  CloseMain(m)
+                  m.Close()
               End Sub)
         north.Close()
         south.Close()
@@ -149,7 +149,7 @@ Public Class MainTests
                       m.DataGridView1.Rows(0).Selected = True
                       GetType(Control).GetMethod("OnDoubleClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(m.DataGridView1, {EventArgs.Empty})
                       Assert.True(WaitFor(Function() File.Exists(mark)))
-                      CloseMain(m)
+                      m.Close()
                   End Sub)
         Finally
             Environment.CurrentDirectory = before

@@ -102,16 +102,6 @@ Public Module Ui
         Return m
     End Function
 
-    ''' <summary>
-    ''' Closes the main window. The program leaves its socket open on close, as it ends right after;
-    ''' here the next window needs port 30303, so the socket is closed too.
-    ''' </summary>
-    Public Sub CloseMain(ByVal m As JalriVio.Main)
-        m.Close()
-        Dim state = GetType(JalriVio.Main).GetField("GlobalUDP", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(m)
-        CType(state.GetType().GetField("UDPClient").GetValue(state), UdpClient).Close()
-    End Sub
-
     ''' <summary>A socket that hears the launcher's discovery broadcast, as a logger does.</summary>
     Public Function Ear() As UdpClient
         Dim u As New UdpClient()
