@@ -9,7 +9,7 @@ Public Class Main
     Public log As String = ""
     Private ReadOnly logLock As New Object
     Dim GlobalUDP As UdpState
-    Public mouseoverrow As Double
+    Public mouseoverrow As Integer
     Private Structure urlresp
         Public payload() As Byte
         Public resultstring() As String
@@ -35,7 +35,6 @@ Public Class Main
                 While sr.Peek <> -1
                     l.Add(sr.ReadLine())
                 End While
-                sr.Dispose()
             End Using
             If l.Count < 3 Then
                 logmess("Ignoring incomplete message from " & inmess.ep.Address.ToString())
@@ -120,9 +119,8 @@ Public Class Main
                     Dim ipinfo As UnicastIPAddressInformationCollection = ipprops.UnicastAddresses
                     For Each ipaddr As UnicastIPAddressInformation In ipinfo
                         logmess(ipaddr.Address.ToString())
-                        Dim z As IPAddress = IPAddress.Parse("0.0.0.0")
                         If Not IsNothing(ipaddr.IPv4Mask) Then
-                            If Not ipaddr.IPv4Mask.Equals(z) Then
+                            If Not ipaddr.IPv4Mask.Equals(IPAddress.Any) Then
                                 Dim baddr As IPAddress = GetBroadcastAddress(ipaddr.Address, ipaddr.IPv4Mask)
                                 Debug.WriteLine("sending to " & baddr.ToString())
                                 logmess("-- sending to " & baddr.ToString())
@@ -213,7 +211,7 @@ Public Class Main
 
         Try
             GlobalUDP.UDPClient = New UdpClient
-            GlobalUDP.ep = New IPEndPoint(IPAddress.Parse("255.255.255.255"), 30303)
+            GlobalUDP.ep = New IPEndPoint(IPAddress.Broadcast, 30303)
             Dim localEP As New IPEndPoint(IPAddress.Any, 30303)
             GlobalUDP.UDPClient.Client.Bind(localEP)
             ' Sending to a broadcast address fails unless this is set.
@@ -386,7 +384,7 @@ Public Class Main
                 Me.Cursor = Cursors.AppStarting
                 Dim timenow As DateTime = Now()
                 Dim timenowuniversal As Date = timenow.ToUniversalTime()
-                ltimesend = timenowuniversal.ToString
+                ltimesend = timenowuniversal
                 Dim response As DialogResult = MsgBox("Are you sure you wish to synchronise the time on logger " & lname & "?" & vbCrLf & vbCrLf & "If yes click OK to perform synchronisation with your PC standard time.", MsgBoxStyle.OkCancel, "Confirm Time Update")
                 If response = DialogResult.OK Then
                     Dim myurl As String = ""
