@@ -78,8 +78,7 @@ Public Class clsDiscovererDeviceSettingsCollection
                         ' The yesno and combo types are compared in lower case, but string is
                         ' compared exactly.
                         If setting.setting_type.ToLower = "yesno" Then
-                            Dim ck As New CheckBox
-                            ck = ctrl
+                            Dim ck As CheckBox = ctrl
                             ' Only "y" in any case checks the box. Anything else, including an
                             ' empty value, unchecks it.
                             If setting.setting_value.ToLower = "y" Then
@@ -89,8 +88,7 @@ Public Class clsDiscovererDeviceSettingsCollection
                             End If
                         End If
                         If setting.setting_type.ToLower = "combo" Then
-                            Dim c As New ComboBox
-                            c = ctrl
+                            Dim c As ComboBox = ctrl
                             ' Clearing the items also drops the current selection, so if no item
                             ' matches below, nothing stays selected.
                             c.Items.Clear()
@@ -128,8 +126,7 @@ Public Class clsDiscovererDeviceSettingsCollection
                                 inset_value = setting.setting_value
                             End If
 
-                            Dim t As New TextBox
-                            t = ctrl
+                            Dim t As TextBox = ctrl
                             t.Text = inset_value
                             ' A maxlen of 0 or less keeps the text box's current MaxLength.
                             If setting.setting_maxlen > 0 Then
@@ -141,16 +138,13 @@ Public Class clsDiscovererDeviceSettingsCollection
                     End If
             End Select
         Next
-        g = New DataGridView
         g = findControlByName("dgvCustomSettings")
         If Not IsNothing(g) Then
 
             ' The grid is refilled with one row per custom entry, name then value, so it needs at
             ' least two columns.
             g.Rows.Clear()
-            Dim newrow As DataGridViewRow
             For Each nvp In manualsettings
-                newrow = New DataGridViewRow
                 g.Rows.Add({nvp.name, nvp.value})
             Next
         End If
@@ -187,8 +181,7 @@ Public Class clsDiscovererDeviceSettingsCollection
                     ' The loop does not stop at the first match. If a name appears again later in
                     ' the file, that later line wins.
                     For i As Integer = 0 To settings.Count - 1
-                        Dim S As New clsDiscovererDeviceSetting
-                        S = settings(i)
+                        Dim S As clsDiscovererDeviceSetting = settings(i)
                         If S.setting_name = sname Then
                             If S.quoted Then
                                 If sval.StartsWith("""") Then sval = Mid(sval, 2)
