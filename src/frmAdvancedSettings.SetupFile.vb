@@ -103,7 +103,6 @@ Partial Public Class frmAdvancedSettings
         ds1.setting_form_name = "cbChan"
         ds1.setting_name = "CHANNEL_LIST"
         ds1.setting_type = "checkboxlist"
-        cbvals = New clsChkBoxVals
         Dim i As Integer = 1
         Do
             cbvals = New clsChkBoxVals
@@ -152,7 +151,6 @@ Partial Public Class frmAdvancedSettings
         ds1.setting_type = "chklist"
         ds1.setting_name = "CHANNEL_LIST"
         ds1.setting_form_name = "cbCh"
-        cbvals = New clsChkBoxVals
         Dim j As Integer
         j = 1
         Do

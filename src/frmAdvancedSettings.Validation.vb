@@ -200,9 +200,6 @@ Partial Public Class frmAdvancedSettings
 
 
     Private Sub TabControl1_Selecting(sender As Object, e As System.Windows.Forms.TabControlCancelEventArgs) Handles TabControl1.Selecting
-        Dim x As DialogResult
-        If x = DialogResult.Cancel Then
-        End If
         If Not ValidatedOK(current_tab) Then
             e.Cancel = True
         Else

@@ -32,10 +32,7 @@ Public Class frmSettings
     End Sub
 
     Private Sub loadSettings()
-        Dim tstr As String
-
-        tstr = My.Settings.lastdevicename
-        tbDeviceName.Text = (tstr)
+        tbDeviceName.Text = My.Settings.lastdevicename
 
 
         ' The stored settings must be loaded before any field or channel box is filled from them.
@@ -641,10 +638,9 @@ Public Class frmSettings
         txt = txt & "SSID=" & ControlChars.Quote & appsettings.networkName & ControlChars.Quote & vbCrLf
         txt = txt & "WIFI_KEY=" & ControlChars.Quote & appsettings.networkkey & ControlChars.Quote & vbCrLf
 
-        Dim tsecurity As String = appsettings.securitytype
         ' A stored value of "wpa2" is written as WPA_AUTO_WITH_PASS_PHRASE. Every other value is
         ' written exactly as stored.
-        If tsecurity = "wpa2" Then
+        If appsettings.securitytype = "wpa2" Then
             txt = txt & "SECURITY=WPA_AUTO_WITH_PASS_PHRASE" & vbCrLf
         Else
             txt = txt & "SECURITY=" & appsettings.securitytype & vbCrLf
