@@ -173,9 +173,9 @@ Next
 End Sub
 
 Public Sub save()
-Dim bytesVectData As New MemoryStream()
+Dim xmlStream As New MemoryStream()
 Dim reader As StreamReader
-Dim writer As New XmlTextWriter(bytesVectData, Encoding.UTF8)
+Dim writer As New XmlTextWriter(xmlStream, Encoding.UTF8)
 
 writer.Formatting = Formatting.Indented
 writer.Indentation = 4
@@ -456,8 +456,8 @@ writer.WriteEndElement()
 writer.WriteEndDocument()
 
 writer.Flush()
-reader = New StreamReader(bytesVectData)
-bytesVectData.Seek(0, SeekOrigin.Begin)
+reader = New StreamReader(xmlStream)
+xmlStream.Seek(0, SeekOrigin.Begin)
 Dim strDocXml As String = reader.ReadToEnd()
 writer.Close()
 My.Settings.appsettings_enc = encryptString(strDocXml)
@@ -493,17 +493,16 @@ End Function
 ' decrypt
 Private Function Decrypt(ByVal strText As String, ByVal sDecrKey As String) As String
 Dim btKey() As Byte = {}
-Dim transformFinalBlock() As Byte = New Byte(strText.Length) {}
+Dim cipherBytes() As Byte
 Try
   btKey = System.Text.Encoding.UTF8.GetBytes(Left(sDecrKey, 8))
   Dim des As New DESCryptoServiceProvider()
-  transformFinalBlock = Convert.FromBase64String(strText)
+  cipherBytes = Convert.FromBase64String(strText)
   Dim ms As New MemoryStream()
   Dim cs As New CryptoStream(ms, des.CreateDecryptor(btKey, IV), CryptoStreamMode.Write)
-  cs.Write(transformFinalBlock, 0, transformFinalBlock.Length)
+  cs.Write(cipherBytes, 0, cipherBytes.Length)
   cs.FlushFinalBlock()
-  Dim encoding As System.Text.Encoding = System.Text.Encoding.UTF8
-  Return encoding.GetString(ms.ToArray())
+  Return System.Text.Encoding.UTF8.GetString(ms.ToArray())
 Catch ex As Exception
 
   Return ex.Message
